@@ -842,9 +842,6 @@ Imports System.Text.RegularExpressions
             MySerialPort.DataBits = 8
             MySerialPort.Handshake = Handshake.None
 
-            'What to do when data is recieved from serial port
-            MySerialPort.ReceivedBytesThreshold = 5
-
             ' Base poll interval for DoCmdRead. This is the only place that sets it.
             responseTimeoutAsms = respTimeoutAsms
 
