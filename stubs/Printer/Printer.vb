@@ -12,7 +12,8 @@ Module Printer
 
     Sub Main(ByVal args() As String)
         ' args(0): the path of the printer's end of the pair
-        Using input As New FileStream(args(0), FileMode.Open, FileAccess.Read, FileShare.ReadWrite), output As New FileStream(args(0), FileMode.Open, FileAccess.Write, FileShare.ReadWrite)
+        Using input As New FileStream(args(0), FileMode.Open, FileAccess.Read, FileShare.ReadWrite),
+              output As New FileStream(args(0), FileMode.Open, FileAccess.Write, FileShare.ReadWrite)
             Do
                 Dim frame As List(Of Byte) = ReadFrame(input)
                 If frame Is Nothing Then
