@@ -61,6 +61,11 @@ Public Class FiscalPrinterTests
         Dim log As String = File.ReadAllText(Path.Combine(folder, "debug_fp3530.log"), Text.Encoding.GetEncoding(1251))
         Assert.Contains("Cmd: 2F, Data: Привіт", log)
         Assert.Contains("Data response: 2F Привіт", log)
+        File.Delete("debug_fp3530.log")
+        FP.Debugger(True)
+        FP.DisplayTextUL("Без теки")
+        FP.Debugger(False)
+        Assert.Contains("Cmd: 2F, Data: Без теки", File.ReadAllText("debug_fp3530.log", Text.Encoding.GetEncoding(1251)))
     End Sub
 
     <Fact>
@@ -175,8 +180,8 @@ Public Class FiscalPrinterTests
         Assert.Equal("2D ", FP.CutReceipt())
         FP.AdvancePaper(10)
         Assert.Contains("2C ", Printer.LinesUntil("2C "))
-        FP.DiscardDataInOutBuffers()
         Assert.Equal("50 ", FP.Sound())
+        FP.DiscardDataInOutBuffers()
         Assert.Equal("6D 2", FP.MakeReceiptCopy(2))
     End Sub
 
@@ -220,17 +225,22 @@ Public Class FiscalPrinterTests
 End Class
 
 ''' <summary>
-''' A line whose far end nobody answers: a socat pair with no printer on it.
+''' A socat pair with no stand-in printer on it: nobody answers, or the test answers by hand.
 ''' </summary>
 Public Class SilentLineTests
 
+    Private Shared Function StartPair(ByVal Port As Integer) As Process
+        File.Delete("COM" & Port)
+        Dim socat As Process = Process.Start("socat", "pty,raw,echo=0,link=COM" & Port & " pty,raw,echo=0,link=COM" & Port & ".printer")
+        Do Until File.Exists("COM" & Port) And File.Exists("COM" & Port & ".printer")
+            Threading.Thread.Sleep(100)
+        Loop
+        Return socat
+    End Function
+
     <Fact>
     Public Sub NoReplyGivesComPortErrorAfterFiveSeconds()
-        File.Delete("COM4")
-        Using socat As Process = Process.Start("socat", "pty,raw,echo=0,link=COM4 pty,raw,echo=0,link=COM4.printer")
-            Do Until File.Exists("COM4")
-                Threading.Thread.Sleep(100)
-            Loop
+        Using socat As Process = StartPair(4)
             Dim fp As New priraVo.FiscalPrinter
             Dim events As New List(Of String)
             AddHandler fp.BeginCommand, Sub() events.Add("BeginCommand")
@@ -241,6 +251,28 @@ Public Class SilentLineTests
             Assert.Equal("COM port error", fp.GetStatus())
             Assert.InRange(watch.ElapsedMilliseconds, 5000, 8000)
             Assert.Equal({"BeginCommand", "EndCommand", "TimeoutData 4A"}, events)
+            fp.ClosePort()
+            socat.Kill()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ReplyInTwoPiecesIsJoined()
+        ' The reply to 4A with the data "OK", framed and checked as the printer sends it.
+        Dim reply As Byte() = {&H1, &H2D, &H21, &H4A, &H4F, &H4B, &H4, &H80, &H80, &H80, &H80, &H80, &H80, &H5, &H30, &H34, &H33, &H3B, &H3}
+        Using socat As Process = StartPair(6),
+              request As New FileStream("COM6.printer", FileMode.Open, FileAccess.Read, FileShare.ReadWrite),
+              answer As New FileStream("COM6.printer", FileMode.Open, FileAccess.Write, FileShare.ReadWrite)
+            Dim fp As New priraVo.FiscalPrinter
+            fp.OpenPort(6, 19200)
+            Dim status As Task(Of String) = Task.Run(Function() fp.GetStatus())
+            request.ReadByte()
+            answer.Write(reply, 0, 4)
+            answer.Flush()
+            Threading.Thread.Sleep(500)
+            answer.Write(reply, 4, reply.Length - 4)
+            answer.Flush()
+            Assert.Equal("OK", status.Result)
             fp.ClosePort()
             socat.Kill()
         End Using

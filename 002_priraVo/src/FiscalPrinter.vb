@@ -81,7 +81,8 @@ Imports System.Text.RegularExpressions
     End Sub
 
     ''' <summary>
-    ''' Out-of-range values are ignored silently. Nothing is sent and nothing is returned.
+    ''' Out-of-range values are ignored silently. Nothing is sent and nothing is returned. The
+    ''' reply is read and dropped, so that it cannot reach the next command.
     ''' </summary>
     Public Sub AdvancePaper(ByVal Lines As Integer)
         '  Lines: 1..99
@@ -90,7 +91,7 @@ Imports System.Text.RegularExpressions
         End If
         ' The count is sent as one character whose code is the number, not as digits, so 10 lines
         ' send Chr(10).
-        DoCmd("2C", Chr(Lines))
+        DoCmdRead("2C", Chr(Lines))
     End Sub
 
     ''' <summary>
@@ -273,15 +274,16 @@ Imports System.Text.RegularExpressions
 
             ' GetDirectoryName returns Nothing for a drive root such as "C:\", and Nothing equals
             ' "" here. The root is then used as the log folder.
-            If System.IO.Path.GetDirectoryName(DebuggerPath) = "" AndAlso Directory.Exists(DebuggerPath) Then
+            If DebuggerPath <> "" AndAlso System.IO.Path.GetDirectoryName(DebuggerPath) = "" AndAlso Directory.Exists(DebuggerPath) Then
                 While Microsoft.VisualBasic.Right(DebuggerPath, 1) = "\"
                     DebuggerPath = Microsoft.VisualBasic.Left(DebuggerPath, DebuggerPath.Length - 1)
                 End While
                 DebuggerLog = DebuggerPath & "\debug_fp3530.log"
             End If
 
-            ' For any other existing folder, the log goes into that folder.
-            If System.IO.Directory.Exists(System.IO.Path.GetDirectoryName(DebuggerPath)) Then
+            ' For any other existing folder, the log goes into that folder. An empty path, which
+            ' GetDirectoryName rejects, keeps the current directory.
+            If DebuggerPath <> "" AndAlso System.IO.Directory.Exists(System.IO.Path.GetDirectoryName(DebuggerPath)) Then
                 DebuggerLog = System.IO.Path.GetDirectoryName(DebuggerPath) & "\debug_fp3530.log"
             End If
 
@@ -307,8 +309,9 @@ Imports System.Text.RegularExpressions
             ' under the original name.
             If FileLen(DebuggerLog) > 10485760 Then
                 ' RenameFile takes a bare name, so the archived log stays in the same folder,
-                ' named with the current date in yyyy-MM-dd form.
-                My.Computer.FileSystem.RenameFile(DebuggerLog, "debug_fp3530_at_" & Format(DateTime.Now, "yyyy-MM-dd") & ".log")
+                ' named with the current date and time in yyyy-MM-dd_HH-mm-ss form, so that a second
+                ' rename on the same day finds no file of that name.
+                My.Computer.FileSystem.RenameFile(DebuggerLog, "debug_fp3530_at_" & Format(DateTime.Now, "yyyy-MM-dd_HH-mm-ss") & ".log")
             End If
             DebuggerWrite = True
         Catch ex As Exception
@@ -475,14 +478,14 @@ Imports System.Text.RegularExpressions
             ' gives 100, 200, 300, 400 and 500 ms. Until OpenPort sets the value it is 0, and the
             ' poll does not sleep.
             While intWaitCoeff <= 5
-                ' The 5-second limit restarts at each round. DateAndTime.Timer counts seconds
-                ' since midnight.
-                timSleep = Microsoft.VisualBasic.DateAndTime.Timer
+                ' The 5-second limit restarts at each round. The Stopwatch timestamp, in seconds,
+                ' does not wrap at midnight.
+                timSleep = Stopwatch.GetTimestamp() / Stopwatch.Frequency
 
                 'Loop here until timeout or response
                 While MySerialPort.BytesToRead = 0
                     Threading.Thread.Sleep(responseTimeoutAsms * intWaitCoeff)
-                    If timSleep + CDbl(5.0) < Microsoft.VisualBasic.DateAndTime.Timer Then
+                    If timSleep + CDbl(5.0) < Stopwatch.GetTimestamp() / Stopwatch.Frequency Then
                         If boolDebug = True Then
                             DebuggerWrite("COM port error. No reply within 5.0 seconds")
                         End If
@@ -494,7 +497,8 @@ Imports System.Text.RegularExpressions
                 End While
 
                 ' Only bytes that have already arrived are read. A reply that arrives in pieces is
-                ' checked as it stands.
+                ' checked once it is as long as the shortest reply, 17 characters, and until it
+                ' passes, each round appends what arrived since.
                 While MySerialPort.BytesToRead > 0
                     strFP = strFP & Chr(MySerialPort.ReadByte())
                 End While
@@ -513,17 +517,15 @@ Imports System.Text.RegularExpressions
                     While Left(strFP, 1) = Chr(&H16)
                         strFP = Mid(strFP, 2)
                     End While
-                    If strFP <> "" Then
+                    If Len(strFP) >= 17 Then
                         ' Assumed reply layout: the last character is the terminator and the four
                         ' before it are the checksum. The checksum covers character 2 up to just
-                        ' before those four. A reply under 5 characters makes Mid throw, and the
-                        ' call returns "".
+                        ' before those four.
                         strBCC = Mid(strFP, strFP.Length - 4, 4)
                         If Me.BCC(Mid(strFP, 2, strFP.Length - 6)) = strBCC Then
                             ' Data starts at character 5, after four leading characters, and the
                             ' last 13 characters are cut off. Example: a 30-character reply yields
-                            ' characters 5..17, which is 13 characters. A reply under 17
-                            ' characters makes Mid throw, so the Catch returns "".
+                            ' characters 5..17, which is 13 characters.
                             DoCmdRead = Mid(strFP, 5, strFP.Length - 17)
                             If boolDebug = True Then
                                 DebuggerWrite("Data response: " & DoCmdRead)
@@ -532,13 +534,10 @@ Imports System.Text.RegularExpressions
                         ElseIf boolDebug = True Then
                             DebuggerWrite("The calculated checksum (" & Me.BCC(Mid(strFP, 2, strFP.Length - 6)) & ") is not equal to the returned (" & strBCC & ")" & DoCmdRead)
                         End If
-                        ' On a checksum mismatch the unread input is discarded. strFP keeps the
-                        ' rejected text, and the next round appends to it.
-                        MySerialPort.DiscardInBuffer()
                     End If
                 End If
-                ' Reached after an ignored lone byte or a failed checksum. After round 5 the loop
-                ' ends with the result still "".
+                ' Reached after an ignored lone byte, a short reply or a failed checksum. After round
+                ' 5 the loop ends with the result still "".
                 intWaitCoeff = intWaitCoeff + 1
             End While
 
@@ -1395,12 +1394,12 @@ Imports System.Text.RegularExpressions
 #Region "Dispose interface implementations"
 
     ''' <summary>
-    ''' Only records that Dispose ran. The serial port is not closed here, so ClosePort has to be
-    ''' called separately.
+    ''' Closes and disposes the serial port, so that the COM port is free for others.
     ''' </summary>
     Protected Overridable Sub Dispose(ByVal disposing As Boolean)
         If Not Me.disposedValue Then
             If disposing Then
+                MySerialPort.Dispose()
             End If
         End If
         Me.disposedValue = True
