@@ -28,7 +28,6 @@ Imports System.Text.RegularExpressions
 
 #Region "declare variables"
     'String sent to ECRs
-    Private indata As String 'Temporary storing the data-in coming from ECR
     Private byteSeq As Byte 'Sequence number. Used in strSeq
     Private strOpen As String 'Opening symbol for all CMD to ECRs
     Private strLen As String 'The length of the stream to be followed. 
@@ -55,7 +54,7 @@ Imports System.Text.RegularExpressions
         MyBase.New()
         Try
             ' The first DoCmd advances this to 33 before it is used.
-            byteSeq = CByte(32)
+            byteSeq = 32
             strOpen = Chr(&H1)
             strLen = ""
             strSeq = ""
@@ -101,33 +100,33 @@ Imports System.Text.RegularExpressions
     ''' use this routine.
     ''' </summary>
     Private Function BCC(ByVal strLine As String) As String
-        'BCC=BasicCheckCode, analogy of the line below in C++
+        'BCC=Block Check Character, analogy of the line below in C++
         '#define BCC(a,b,c) (0x80+(a-0x1F)*0x10+((b-0x1F)&0xF0)/0x10+(c-0x1F))\
         '                  *0x100+0x80+((b-0x1F)&0x0F)*0x10+((c-0x1F)&0xF0)/0x10
-        Dim tmpStat As Long
-        Dim tmpMod As String
+        Dim tmpSum As Long
+        Dim tmpHex As String
         Dim i As Integer
 
         BCC = "30303030"
-        tmpMod = ""
+        tmpHex = ""
 
         Try
             'Calculate BCC code
-            tmpStat = 0
+            tmpSum = 0
             ' The sum is kept in a Long. Only its last four hex digits are used, so the result is
             ' the sum modulo 65536.
             For i = 1 To strLine.Length
-                tmpStat = tmpStat + Asc(Mid(strLine, i, 1))
+                tmpSum = tmpSum + Asc(Mid(strLine, i, 1))
             Next
 
             'Turn Decimal format to ASC (4 chars) format
-            tmpMod = Right("0000" & Hex(tmpStat), 4)
+            tmpHex = Right("0000" & Hex(tmpSum), 4)
 
             'Add the chars to form the BCC check (ASC format)
-            tmpMod = "3" & Mid(tmpMod, 1, 1) & "3" & Mid(tmpMod, 2, 1) & "3" & Mid(tmpMod, 3, 1) & "3" & Mid(tmpMod, 4, 1)
+            tmpHex = "3" & Mid(tmpHex, 1, 1) & "3" & Mid(tmpHex, 2, 1) & "3" & Mid(tmpHex, 3, 1) & "3" & Mid(tmpHex, 4, 1)
 
             'Turn BCC to Char format
-            BCC = Chr(CInt("&H" & Mid(tmpMod, 1, 2))) & Chr(CInt("&H" & Mid(tmpMod, 3, 2))) & Chr(CInt("&H" & Mid(tmpMod, 5, 2))) & Chr(CInt("&H" & Mid(tmpMod, 7, 2)))
+            BCC = Chr(CInt("&H" & Mid(tmpHex, 1, 2))) & Chr(CInt("&H" & Mid(tmpHex, 3, 2))) & Chr(CInt("&H" & Mid(tmpHex, 5, 2))) & Chr(CInt("&H" & Mid(tmpHex, 7, 2)))
 
         Catch
             'Nothing
@@ -409,9 +408,9 @@ Imports System.Text.RegularExpressions
 
             ' The sequence runs 33..127 and then wraps to 32. Every call advances it, including
             ' calls whose reply is never read.
-            byteSeq = byteSeq + CByte(1)
+            byteSeq = byteSeq + 1
             If byteSeq = 128 Then
-                byteSeq = CByte(32)
+                byteSeq = 32
             End If
             strSeq = Chr(byteSeq)
             ' The command code comes in as two hex digits and is sent as the single character with
@@ -419,7 +418,7 @@ Imports System.Text.RegularExpressions
             strCmd = Chr(CInt("&H" & CmdAsHex))
             strData = strDataAsCharacters
 
-            'FIRST, CALCULATE THE LENGTH OF THE STREAM TO BE SENT - Use Function Count to calculate the length of the stream
+            'FIRST, CALCULATE THE LENGTH OF THE STREAM TO BE SENT - Use Function CountBytes to calculate the length of the stream
             'FOLLOWED BY THE OPEN DELIMITER (STX)
             strLen = CountBytes(strSeq & strCmd & strData & strClose)
 
@@ -450,17 +449,14 @@ Imports System.Text.RegularExpressions
     Private Function DoCmdRead(ByVal CmdAsHex As String, Optional ByVal strDataAsCharacters As String = "") As String
         Dim intWaitCoeff As Integer
         Dim strFP As String
-        ' This local strBCC hides the class field of the same name.
-        Dim strBCC As String
-        Dim timSleep As Double
-
-        Dim ex As System.Exception
+        Dim strReplyBCC As String
+        Dim timStart As Double
 
 
         intWaitCoeff = 1
         DoCmdRead = ""
         strFP = ""
-        strBCC = ""
+        strReplyBCC = ""
 
         RaiseEvent BeginCommand() 'Cursor handler at the beggining
 
@@ -480,12 +476,12 @@ Imports System.Text.RegularExpressions
             While intWaitCoeff <= 5
                 ' The 5-second limit restarts at each round. The Stopwatch timestamp, in seconds,
                 ' does not wrap at midnight.
-                timSleep = Stopwatch.GetTimestamp() / Stopwatch.Frequency
+                timStart = Stopwatch.GetTimestamp() / Stopwatch.Frequency
 
                 'Loop here until timeout or response
                 While MySerialPort.BytesToRead = 0
                     Threading.Thread.Sleep(responseTimeoutAsms * intWaitCoeff)
-                    If timSleep + CDbl(5.0) < Stopwatch.GetTimestamp() / Stopwatch.Frequency Then
+                    If timStart + 5.0 < Stopwatch.GetTimestamp() / Stopwatch.Frequency Then
                         If boolDebug = True Then
                             DebuggerWrite("COM port error. No reply within 5.0 seconds")
                         End If
@@ -521,8 +517,8 @@ Imports System.Text.RegularExpressions
                         ' Assumed reply layout: the last character is the terminator and the four
                         ' before it are the checksum. The checksum covers character 2 up to just
                         ' before those four.
-                        strBCC = Mid(strFP, strFP.Length - 4, 4)
-                        If Me.BCC(Mid(strFP, 2, strFP.Length - 6)) = strBCC Then
+                        strReplyBCC = Mid(strFP, strFP.Length - 4, 4)
+                        If Me.BCC(Mid(strFP, 2, strFP.Length - 6)) = strReplyBCC Then
                             ' Data starts at character 5, after four leading characters, and the
                             ' last 13 characters are cut off. Example: a 30-character reply yields
                             ' characters 5..17, which is 13 characters.
@@ -532,7 +528,7 @@ Imports System.Text.RegularExpressions
                             End If
                             Exit While
                         ElseIf boolDebug = True Then
-                            DebuggerWrite("The calculated checksum (" & Me.BCC(Mid(strFP, 2, strFP.Length - 6)) & ") is not equal to the returned (" & strBCC & ")" & DoCmdRead)
+                            DebuggerWrite("The calculated checksum (" & Me.BCC(Mid(strFP, 2, strFP.Length - 6)) & ") is not equal to the returned (" & strReplyBCC & ")" & DoCmdRead)
                         End If
                     End If
                 End If
@@ -543,7 +539,7 @@ Imports System.Text.RegularExpressions
 
             RaiseEvent EndCommand() 'Cursor handler at the end
 
-        Catch ex
+        Catch ex As Exception
             RaiseEvent EndCommand() 'Cursor handler at the end
 
             If boolDebug = True Then
@@ -875,7 +871,7 @@ Imports System.Text.RegularExpressions
             Exit Function
         End If
 
-        OpenReturnReceipt = DoCmdRead("55", intOperator.ToString & "," & Pass & "," & (PlaceNum) & ",I")
+        OpenReturnReceipt = DoCmdRead("55", intOperator.ToString & "," & Pass & "," & PlaceNum & ",I")
     End Function
 
     Public Function PrintDiagnosticInfo() As String
@@ -1144,7 +1140,7 @@ Imports System.Text.RegularExpressions
         ' Names longer than 24 characters are split by a tab after character 24 and cut after
         ' character 48. Names of 24 or fewer go unchanged.
         If Name.Length > 24 Then
-            Name = Left(Name, 24) & Chr(9) & Mid(Name, 25, 24)
+            Name = Left(Name, 24) & vbTab & Mid(Name, 25, 24)
         End If
 
         SetArticle = DoCmdRead("6B", "P" & strTax & Code.ToString & "," & Grp.ToString & "," & Trim(Str(Price)) & "," & Pass & "," & Name)
@@ -1348,7 +1344,7 @@ Imports System.Text.RegularExpressions
         ' Text of exactly 25 characters is sent unchanged. Longer text is split by a line feed
         ' after character 24 and cut after character 48.
         If Text.Length > 25 Then
-            Text = Left(Text, 24) & Chr(10) & Mid(Text, 25, 24)
+            Text = Left(Text, 24) & vbLf & Mid(Text, 25, 24)
         End If
 
         strPayMode = ""
@@ -1370,7 +1366,7 @@ Imports System.Text.RegularExpressions
                 Exit Function
         End Select
         '%% << 15 >> 35 b textrd
-        Total = DoCmdRead("35", Text & Chr(9) & strPayMode & (Replace(Format(Math.Abs(Sum), "###0.00").ToString, ",", ".")))
+        Total = DoCmdRead("35", Text & vbTab & strPayMode & Replace(Format(Math.Abs(Sum), "###0.00"), ",", "."))
 
     End Function
 
